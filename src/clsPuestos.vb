@@ -1,0 +1,3 @@
+Public Class clsPuestos
+
+End Class
