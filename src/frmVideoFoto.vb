@@ -14,7 +14,7 @@ Public Class frmVideoFoto
     End Enum
     Private m_State As State = State.Uninit
 
-    Private m_play As Capture = Nothing
+    Private m_play As Capture3 = Nothing
     Private m_play3 As Capture3 = Nothing
 
     Public Delegate Sub AddItemCallBack(ByVal Item As Boolean)
