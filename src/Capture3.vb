@@ -72,14 +72,14 @@ Public Class Capture3
 		' windowlessCtrl is a cast of vmr9, not a separate object, so it is cleared here rather
 		' than released on its own.
 		If vmr9 IsNot Nothing Then
-			Marshal.ReleaseComObject(vmr9)
+			If Marshal.IsComObject(vmr9) Then Marshal.ReleaseComObject(vmr9)
 			vmr9 = Nothing
 			windowlessCtrl = Nothing
 		End If
 
 		' mediaControl is a cast of graphBuilder and goes with it.
 		If graphBuilder IsNot Nothing Then
-			Marshal.ReleaseComObject(graphBuilder)
+			If Marshal.IsComObject(graphBuilder) Then Marshal.ReleaseComObject(graphBuilder)
 			graphBuilder = Nothing
 			mediaControl = Nothing
 		End If
@@ -306,7 +306,9 @@ Public Class Capture3
                 ' Shouldn't have any errors, but just in case....
                 MessageBox.Show("Failed getting image: " & ex.Message)
             Finally
+                ' The flipped bitmap still reads the memory freed below, so a copy is kept.
                 If img IsNot Nothing Then
+                    img = New Bitmap(img)
                 End If
                 Marshal.FreeCoTaskMem(p)
             End Try

@@ -73,6 +73,7 @@ Public Class Entrada
         ' Button2 makes No the default, so pressing Enter does not confirm.
         mResultadoBorrado = MessageBox.Show("¿Quiere eliminar la empresa " & cbEmpresas.Text.ToString & "?", "Eliminar la empresa", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2)
         If mResultadoBorrado = Windows.Forms.DialogResult.Yes Then
+            frmDatosEmpresa.BorrarEmpresa(mNumEmpresa)
 
             Empresa = New DatosEmpresaR
             Call SeleccionarEmpresa()
@@ -317,6 +318,8 @@ Public Class Entrada
                 'Borramos la foto
                 picFoto.BackgroundImage = Nothing
                 picFoto.Image = Nothing
+                mPuesto.rutaFoto = ""
+                GuardarFoto()
                 Me.btBorrarFoto.Enabled = False
             End If
         End If

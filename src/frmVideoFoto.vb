@@ -23,6 +23,7 @@ Public Class frmVideoFoto
     Private Sub Video2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         AplicarIdioma()
+        CargarFotos(mPuesto.idPuesto, mnumMetodo)
         If mRutaVideo <> "" Then
 
 
@@ -294,9 +295,8 @@ Public Class frmVideoFoto
     End Sub
     ''' <summary>
     ''' Only the "psicoBelvivo" method writes anything. The folder is built from
-    ''' variables.rutaDocumentos; with "C:\Datos" and company 7 it becomes
-    ''' "C:\Datos/Belvivo/\documentos\7\fotos". "/Belvivo/" does not end in "\", so "\documentos\" is
-    ''' always appended.
+    ''' variables.rutaDocumentos; with "/datos" and company 7 it becomes
+    ''' "/datos/Belvivo/documentos/7/fotos".
     ''' </summary>
     Private Sub btGuardarFoto_Click(sender As System.Object, e As System.EventArgs) Handles btGuardarFoto.Click
         Dim AccesoEmpresa As New DatosEmpresa
@@ -305,14 +305,14 @@ Public Class frmVideoFoto
         Dim directorioFotosEmpresa As String = variables.rutaDocumentos & "/Belvivo/"
 
         directorioApp = directorioFotosEmpresa
-        If directorioApp.EndsWith("\") Then
-            directorioFotos = directorioApp + "documentos\"
+        If directorioApp.EndsWith("/") Then
+            directorioFotos = directorioApp + "documentos/"
         Else
-            directorioFotos = directorioApp + "\documentos\"
+            directorioFotos = directorioApp + "/documentos/"
         End If
         datosEmp.AsignarDatos(AccesoEmpresa.SeleccionarEmpresa(gIdEmpresa))
         Dim directorioFotosEmp As String = directorioFotos + datosEmp.idEmpresa.ToString
-        Dim directorioFotosTareas As String = directorioFotosEmp + "\fotos"
+        Dim directorioFotosTareas As String = directorioFotosEmp + "/fotos"
 
         If My.Computer.FileSystem.DirectoryExists(directorioFotosTareas) Then
         Else
@@ -325,7 +325,7 @@ Public Class frmVideoFoto
                 Case "psicoBelvivo"
                     mPuesto.rutaVideo = mRutaVideo
 
-                    If My.Computer.FileSystem.FileExists(directorioFotosTareas & "\psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp") Then
+                    If My.Computer.FileSystem.FileExists(directorioFotosTareas & "/psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp") Then
                         ' When the capture is the same Image object already shown in
                         ' Entrada.picFoto, the file is not rewritten. Otherwise the old image is
                         ' disposed and the old file is deleted before the new one is saved, and
@@ -338,14 +338,14 @@ Public Class frmVideoFoto
                             Entrada.picFoto.BackgroundImage = PicFotoCaptura.BackgroundImage
                             Entrada.picFoto.Image = Nothing
 
-                            My.Computer.FileSystem.DeleteFile(directorioFotosTareas & "\psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp")
-                            PicFotoCaptura.BackgroundImage.Save(directorioFotosTareas & "\psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp")
-                            mPuesto.rutaFoto = directorioFotosTareas & "\psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp"
+                            My.Computer.FileSystem.DeleteFile(directorioFotosTareas & "/psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp")
+                            PicFotoCaptura.BackgroundImage.Save(directorioFotosTareas & "/psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp")
+                            mPuesto.rutaFoto = directorioFotosTareas & "/psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp"
                         End If
 
                     Else
-                        PicFotoCaptura.BackgroundImage.Save(directorioFotosTareas & "\psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp")
-                        mPuesto.rutaFoto = directorioFotosTareas & "\psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp"
+                        PicFotoCaptura.BackgroundImage.Save(directorioFotosTareas & "/psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp")
+                        mPuesto.rutaFoto = directorioFotosTareas & "/psico_Foto_" & mPuesto.Puesto.ToString & "_.bmp"
                     End If
                     Entrada.GuardarFoto()
             End Select
@@ -437,23 +437,34 @@ Public Class frmVideoFoto
         Dim directorioFotosEmpresa As String = variables.rutaDocumentos & "/JalneVan/"
 
         directorioApp = directorioFotosEmpresa
-        If directorioApp.EndsWith("\") Then
-            directorioFotos = directorioApp + "documentos\"
+        If directorioApp.EndsWith("/") Then
+            directorioFotos = directorioApp + "documentos/"
         Else
-            directorioFotos = directorioApp + "\documentos\"
+            directorioFotos = directorioApp + "/documentos/"
         End If
 
 
         datosEmp.AsignarDatos(AccesoEmpresa.SeleccionarEmpresa(gIdEmpresa))
         Dim directorioFotosEmp As String = directorioFotos + datosEmp.idEmpresa.ToString
-        Dim directorioFotosTareas As String = directorioFotosEmp + "\fotos"
+        Dim directorioFotosTareas As String = directorioFotosEmp + "/fotos"
 
         If My.Computer.FileSystem.DirectoryExists(directorioFotosTareas) Then
         Else
             My.Computer.FileSystem.CreateDirectory(directorioFotosTareas)
         End If
         Select Case mMetodo
-
+            Case "psicoBelvivo"
+                ' The file takes the first number that no photo of the position has.
+                Do
+                    numfoto += 1
+                Loop While My.Computer.FileSystem.FileExists(directorioFotosTareas & "/psico_Foto_" & mPuesto.idPuesto & "_" & numfoto & ".bmp")
+                foto2 = New DatosFotos
+                foto2.idTarea = mPuesto.idPuesto
+                foto2.numMetodo = mnumMetodo
+                foto2.rutaFoto = directorioFotosTareas & "/psico_Foto_" & mPuesto.idPuesto & "_" & numfoto & ".bmp"
+                PicFotoCaptura.BackgroundImage.Save(foto2.rutaFoto)
+                ' Named by its id, as CargarFotos names the thumbnails it loads.
+                foto.Name = AccesoFotos.AnadirFotoYultimoRegistro(foto2)
         End Select
 
     End Sub

@@ -58,8 +58,20 @@ Namespace Global.System.Data.OleDb
             Adaptador = New Global.Mono.Data.Sqlite.SqliteDataAdapter(selectCommandText, selectConnection.Conexion)
         End Sub
 
+        ''' <summary>
+        ''' SQLite gives its integers as Long; they are handed on as Integer, as Jet gives its
+        ''' Long Integer and AutoNumber columns.
+        ''' </summary>
         Public Function Fill(ByVal dataTable As DataTable) As Integer
-            Return Adaptador.Fill(dataTable)
+            Dim leida As New DataTable
+            Adaptador.Fill(leida)
+            For Each columna As DataColumn In leida.Columns
+                dataTable.Columns.Add(columna.ColumnName, If(columna.DataType Is GetType(Long), GetType(Integer), columna.DataType))
+            Next
+            For Each fila As DataRow In leida.Rows
+                dataTable.Rows.Add(fila.ItemArray)
+            Next
+            Return leida.Rows.Count
         End Function
     End Class
 
