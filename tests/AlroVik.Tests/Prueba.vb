@@ -67,7 +67,7 @@ Public MustInherit Class Prueba
     ''' <summary>Chooses archivo in the next file dialog.</summary>
     Protected Sub ElegirArchivo(ByVal archivo As String)
         Responder(Sub(dialogo)
-                      dialogo.Controls.OfType(Of ComboBox)().First().Text = archivo
+                      dialogo.Controls.OfType(Of ComboBox)().Where(Function(c) c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).First().Text = archivo
                       dialogo.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
                   End Sub)
     End Sub
