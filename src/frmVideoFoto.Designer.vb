@@ -359,7 +359,7 @@ Partial Class frmVideoFoto
         Me.btAnadirFoto.Text = "      &Añadir Foto"
         Me.btAnadirFoto.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btAnadirFoto.UseVisualStyleBackColor = True
-        Me.btAnadirFoto.Visible = False
+        Me.btAnadirFoto.Visible = True
         '
         'Panel7
         '
@@ -390,7 +390,7 @@ Partial Class frmVideoFoto
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.WhiteSmoke
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.ClientSize = New System.Drawing.Size(646, 496)
+        Me.ClientSize = New System.Drawing.Size(968, 496)
         Me.ControlBox = False
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.Panel7)

@@ -52,7 +52,7 @@ Public Class frmVideoFoto
                     lblPath.Text = mRutaVideo
                     Dim punto As Integer
                     ' For "C:\v\tarea.mp4" the name is "tarea" and the extension is "mp4".
-                    punto = mRutaVideo.LastIndexOf("\") + 1
+                    punto = mRutaVideo.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1
                     Dim ruta As String = mRutaVideo.Substring(punto)
                     punto = ruta.LastIndexOf(".")
                     Dim nomFich As String = ruta.Substring(0, punto)
@@ -217,7 +217,7 @@ Public Class frmVideoFoto
                 btnStart.Enabled = True
                 btInicio.Enabled = True
                 Dim punto As Integer
-                punto = ofd.FileName.LastIndexOf("\") + 1
+                punto = ofd.FileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1
                 Dim ruta As String = ofd.FileName.Substring(punto)
                 punto = ruta.LastIndexOf(".")
                 Dim nomFich As String = ruta.Substring(0, punto)
