@@ -416,7 +416,8 @@ Public Class frmVideoFoto
         foto.Width = 140
         foto.Height = 103
 
-        ' The name takes the current control count, so "foto3" follows three existing thumbnails.
+        ' The name takes the current control count, so "foto3" follows three existing thumbnails,
+        ' until the method below names it by its photo id.
         Dim i As Integer = flPanelFotos.Controls.Count()
         foto.Name = "foto" & CStr(i)
         ' The thumbnail shares the captured Image object rather than holding its own copy.
