@@ -13,6 +13,8 @@ Public Class Capture3
 	Implements IDisposable
     Private graphBuilder As IFilterGraph2 = Nothing
 	Private mediaControl As IMediaControl = Nothing
+	Private mediaEvent As IMediaEvent = Nothing
+	Private eventThread As Threading.Thread = Nothing
 	Private vmr9 As IBaseFilter = Nothing
 	Private windowlessCtrl As IVMRWindowlessControl9 = Nothing
 	Private handlersAdded As Boolean = false
@@ -58,6 +60,16 @@ Public Class Capture3
 	''' <summary> Tear down everything downstream of the source filter. </summary>
 	Private Sub CloseInterfaces()
 
+		' Let the event thread end before the graph goes. It may be raising StopPlay, whose handler
+		' waits on this thread, so messages are handled meanwhile.
+		m_State = GraphState.Exiting
+		If eventThread IsNot Nothing AndAlso eventThread IsNot Threading.Thread.CurrentThread Then
+			Do Until eventThread.Join(10)
+				Application.DoEvents()
+			Loop
+			eventThread = Nothing
+		End If
+
 		' Stop the graph
 		If mediaControl IsNot Nothing Then
 			mediaControl.[Stop]()
@@ -77,11 +89,12 @@ Public Class Capture3
 			windowlessCtrl = Nothing
 		End If
 
-		' mediaControl is a cast of graphBuilder and goes with it.
+		' mediaControl and mediaEvent are casts of graphBuilder and go with it.
 		If graphBuilder IsNot Nothing Then
 			If Marshal.IsComObject(graphBuilder) Then Marshal.ReleaseComObject(graphBuilder)
 			graphBuilder = Nothing
 			mediaControl = Nothing
+			mediaEvent = Nothing
 		End If
 
 	End Sub
@@ -186,6 +199,12 @@ Public Class Capture3
             ' Have DirectShow find the correct render/effect filters
             hr = graphBuilder.RenderFile(fileName, Nothing)
             DsError.ThrowExceptionForHR(hr)
+
+            ' Watch the graph's events on a thread of its own, to hear when the video ends.
+            mediaEvent = DirectCast(graphBuilder, IMediaEvent)
+            eventThread = New Threading.Thread(AddressOf EventWait)
+            eventThread.IsBackground = True
+            eventThread.Start()
         Catch ex As Exception
             ' On any failure everything is released and only a message is shown. Nothing is thrown
             ' to the caller, and RunGraph then does nothing.
@@ -194,6 +213,29 @@ Public Class Capture3
                             MessageBoxButtons.OK, MessageBoxIcon.[Error])
         End Try
     End Sub
+
+	''' <summary>
+	''' Reads the graph's events until the graph is closed. At the end of the video it stops the
+	''' graph and raises StopPlay, on this thread.
+	''' </summary>
+	Private Sub EventWait()
+
+		Dim ec As EventCode
+		Dim p1, p2 As IntPtr
+
+		Do While m_State <> GraphState.Exiting
+			' The short timeout lets the thread see Exiting soon after CloseInterfaces sets it.
+			Dim hr As Integer = mediaEvent.GetEvent(ec, p1, p2, 100)
+			If hr >= 0 Then
+				mediaEvent.FreeEventParams(ec, p1, p2)
+				If ec = EventCode.Complete Then
+					StopGraph()
+					RaiseEvent StopPlay(Me)
+				End If
+			End If
+		Loop
+
+	End Sub
 
 	''' <summary>
 	''' Streams and mode must be set before the renderer's pins connect. A windowless renderer has

@@ -1,7 +1,8 @@
 ' Stand-in for DirectShowLib, the .NET face of DirectShow, Windows' COM media graph, which cannot
 ' be had here. It holds only what Capture3 uses and hands the media work on to Debian's ffmpeg:
 ' ffprobe reads a video's length and frame size, ffmpeg reads the frame at the current position.
-' The graph's clock runs between Run and Stop; nothing is drawn on screen.
+' The graph's clock runs between Run and Stop, and reports Complete when it reaches the video's
+' length; nothing is drawn on screen.
 Namespace Global.DirectShowLib
 
     Public Interface IBaseFilter
@@ -25,6 +26,15 @@ Namespace Global.DirectShowLib
         Function put_CurrentPosition(ByVal llTime As Double) As Integer
         Function get_CurrentPosition(ByRef pllTime As Double) As Integer
     End Interface
+
+    Public Interface IMediaEvent
+        Function GetEvent(ByRef lEventCode As EventCode, ByRef lParam1 As IntPtr, ByRef lParam2 As IntPtr, ByVal msTimeout As Integer) As Integer
+        Function FreeEventParams(ByVal lEvCode As EventCode, ByVal lParam1 As IntPtr, ByVal lParam2 As IntPtr) As Integer
+    End Interface
+
+    Public Enum EventCode
+        Complete = 1
+    End Enum
 
     Public Interface IVMRFilterConfig9
         Function SetNumberOfStreams(ByVal dwMaxStreams As Integer) As Integer
@@ -79,9 +89,10 @@ Namespace Global.DirectShowLib
     End Class
 
     Public Class FilterGraph
-        Implements IFilterGraph2, IMediaControl, IMediaPosition
+        Implements IFilterGraph2, IMediaControl, IMediaPosition, IMediaEvent
 
         Friend Const S_OK As Integer = 0
+        Friend Const E_ABORT As Integer = &H80004004
         Friend Const E_FAIL As Integer = &H80004005
         Friend Const VFW_E_UNSUPPORTED_STREAM As Integer = &H80040265
 
@@ -89,6 +100,7 @@ Namespace Global.DirectShowLib
         Private ReadOnly mReloj As New Stopwatch
         Private mInicio As Double
         Private mDuracion As Double
+        Private mFinAvisado As Boolean
         Friend Archivo As String
         Friend Ancho, Alto As Integer
 
@@ -116,6 +128,7 @@ Namespace Global.DirectShowLib
         End Function
 
         Public Function Run() As Integer Implements IMediaControl.Run
+            mFinAvisado = False
             mReloj.Start()
             Return S_OK
         End Function
@@ -132,12 +145,38 @@ Namespace Global.DirectShowLib
 
         Public Function put_CurrentPosition(ByVal llTime As Double) As Integer Implements IMediaPosition.put_CurrentPosition
             mInicio = llTime
+            mFinAvisado = False
             If mReloj.IsRunning Then mReloj.Restart() Else mReloj.Reset()
             Return S_OK
         End Function
 
         Public Function get_CurrentPosition(ByRef pllTime As Double) As Integer Implements IMediaPosition.get_CurrentPosition
             pllTime = Math.Min(mInicio + mReloj.Elapsed.TotalSeconds, mDuracion)
+            Return S_OK
+        End Function
+
+        ''' <summary>
+        ''' Reports Complete once each time the running clock reaches the video's length; otherwise
+        ''' waits up to msTimeout milliseconds and answers E_ABORT.
+        ''' </summary>
+        Public Function GetEvent(ByRef lEventCode As EventCode, ByRef lParam1 As IntPtr, ByRef lParam2 As IntPtr, ByVal msTimeout As Integer) As Integer Implements IMediaEvent.GetEvent
+            Dim espera As Stopwatch = Stopwatch.StartNew()
+            Do
+                Dim posicion As Double
+                get_CurrentPosition(posicion)
+                If mReloj.IsRunning AndAlso posicion >= mDuracion AndAlso Not mFinAvisado Then
+                    mFinAvisado = True
+                    lEventCode = EventCode.Complete
+                    lParam1 = IntPtr.Zero
+                    lParam2 = IntPtr.Zero
+                    Return S_OK
+                End If
+                If espera.ElapsedMilliseconds >= msTimeout Then Return E_ABORT
+                Threading.Thread.Sleep(10)
+            Loop
+        End Function
+
+        Public Function FreeEventParams(ByVal lEvCode As EventCode, ByVal lParam1 As IntPtr, ByVal lParam2 As IntPtr) As Integer Implements IMediaEvent.FreeEventParams
             Return S_OK
         End Function
 

@@ -99,6 +99,9 @@ Public MustInherit Class Prueba
     Public Sub Dispose() Implements IDisposable.Dispose
         mReloj.Dispose()
         RemoveHandler Application.ThreadException, AddressOf AnotarError
+        For Each video As frmVideoFoto In Application.OpenForms.OfType(Of frmVideoFoto)().ToList()
+            video.btCerrar.PerformClick()
+        Next
         For Each ventana As Form In Application.OpenForms.Cast(Of Form)().ToList()
             ventana.Dispose()
         Next

@@ -77,8 +77,8 @@ Public Class PruebasVideo
 
         Boton(video, "btnStart").PerformClick()
         Assert.Equal("Pausa", Boton(video, "btnStart").Text)
-        Assert.True(Esperar(Function() video.hsPosition.Value = 2))
-        Assert.StartsWith("Posición: 2", video.lblPosition.Text)
+        Assert.True(Esperar(Function() video.hsPosition.Value = 1))
+        Assert.StartsWith("Posición: 1", video.lblPosition.Text)
         Boton(video, "btnStart").PerformClick()
         Assert.Equal("   &Play", Boton(video, "btnStart").Text)
 
@@ -94,6 +94,29 @@ Public Class PruebasVideo
         Boton(video, "btnStart").PerformClick()
         Assert.Equal("sec(s) 3", video.lblDuration.Text)
         Assert.Equal("Pausa", Boton(video, "btnStart").Text)
+    End Sub
+
+    <Fact>
+    Public Sub AlAcabarElVideoSeParaSeRebobinaYSePuedeVolverAVer()
+        Dim video As frmVideoFoto = AbrirVideo(CrearVideo("clip.mp4", 2))
+        Dim play As Button = Boton(video, "btnStart")
+
+        For vez As Integer = 1 To 2
+            Dim reloj As Stopwatch = Stopwatch.StartNew()
+            play.PerformClick()
+            Assert.Equal("Pausa", play.Text)
+            Assert.True(Esperar(Function() play.Text = "   &Play"))
+            Assert.InRange(reloj.ElapsedMilliseconds, 1900, 4000)
+            Assert.InRange(video.hsPosition.Value, 1, 2)
+            Dim abajo As Color = Capturar(video).GetPixel(80, 100)
+            Assert.True(abajo.R > 200 AndAlso abajo.B < 50, abajo.ToString())
+        Next
+
+        play.PerformClick()
+        Dim captura As Capture3 = GetType(frmVideoFoto).GetField("m_play3", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(video)
+        Dim hilo As Thread = GetType(Capture3).GetField("eventThread", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(captura)
+        video.btCerrar.PerformClick()
+        Assert.False(hilo.IsAlive)
     End Sub
 
     <Fact>
