@@ -210,8 +210,8 @@ Public Class Entrada
 
         If mPuestosDt.Rows.Count > 0 Then
             For w = 0 To mPuestosDt.Rows.Count - 1
-                ' After the loop, mPuesto holds the last listed position until the selection
-                ' handler reloads it.
+                ' Adding the first row selects it, and the selection handler then shows the
+                ' position that mPuesto holds.
                 mPuesto.AsignarDatos(mPuestosDt.Rows(w))
 
                 grdPuestos.Rows.Add()
@@ -220,6 +220,8 @@ Public Class Entrada
                 grdPuestos.Item(2, w).Value = mPuesto.trabajadores
 
             Next
+            ' The first row stays selected, so mPuesto goes back to its record.
+            mPuesto.AsignarDatos(mPuestosDt.Rows(0))
         End If
 
 
@@ -297,6 +299,8 @@ Public Class Entrada
                     Call ConfigurarTablaFactores(mNumEmpresa)
                 Else
                     'No hay puestos
+                    Call ConfigurarTablaPuestos(mNumEmpresa)
+                    Call ConfigurarTablaFactores(mNumEmpresa)
                 End If
             End If
         End If

@@ -80,10 +80,13 @@ Public Class AccesosFotos
     ''' Matches on idFoto alone; the other fields of foto are not used.
     ''' </summary>
     Public Function BorrarFoto(ByVal foto As DatosFotos) As Boolean
+        Dim BorrarRegistro = True
         Dim strSqlCamposInsertados = "DELETE FROM Fotos "
         strSqlCamposInsertados += "WHERE idFotos = " & foto.idFoto
 
         datos.Sql_EjecutaSinRes(strSqlCamposInsertados)
+
+        Return BorrarRegistro
     End Function
 
     ''' <summary>

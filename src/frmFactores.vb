@@ -5,11 +5,11 @@ Public Class frmFactores
 
 
     ''' <summary>
-    ''' Both Aceptar and Cancelar run this handler, so cancelling also saves the current answers.
+    ''' Both Aceptar and Cancelar run this handler; only Aceptar saves the current answers.
     ''' </summary>
     Private Sub btAceptar_Click(sender As Object, e As EventArgs) Handles btAceptar.Click, btCancelar.Click
 
-        GuardarFactores()
+        If sender Is btAceptar Then GuardarFactores()
 
         Me.Close()
         Me.Dispose()

@@ -52,7 +52,9 @@ Public Class frmFotoAmpliada
             End If
 
             'borramos la foto del disco y de la BBDD 
-            picFoto.BackgroundImage.Dispose()
+            If Not picFoto.BackgroundImage Is Nothing Then
+                picFoto.BackgroundImage.Dispose()
+            End If
             picFoto.Image = Nothing
             picFoto.BackgroundImage = Nothing
 
@@ -61,7 +63,9 @@ Public Class frmFotoAmpliada
                 My.Computer.FileSystem.DeleteFile(datosFoto.rutaFoto)
             End If
 
-            accFoto.BorrarFoto(datosFoto)
+            If picFoto.Name <> "picFoto" Then
+                accFoto.BorrarFoto(datosFoto)
+            End If
 
         Else
             Me.DialogResult = Windows.Forms.DialogResult.No
@@ -87,11 +91,13 @@ Public Class frmFotoAmpliada
     Private Sub picFoto_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles picFoto.MouseMove
 
 
-        Dim grfx As Graphics = Graphics.FromImage(picFoto.BackgroundImage)
+        ' Drawn on the box's surface, not into the photo, which the source box shares.
+        Dim grfx As Graphics = picFoto.CreateGraphics()
         Dim newPoint As New Point(0, 0)
         Dim myRectangles As Rectangle
         grfx.FillEllipse(Brushes.White, New Rectangle(100, 100, 100, 100))
         grfx.FillRectangle(Brushes.Azure, New Rectangle(100, 100, 50, 50))
+        grfx.Dispose()
 
         Dim circulo As New Circle(37, 43, 2.5)
 

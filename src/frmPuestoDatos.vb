@@ -26,9 +26,9 @@ Public Class frmPuestoDatos
             txtTrabajadores.Text = "0"
         End If
 
-        ' This check must stay ahead of CInt, which throws on non-numeric text. CInt rounds
-        ' decimals to even, so "2.5" is saved as 2.
-        If Not IsNumeric(txtTrabajadores.Text) Then
+        ' This check must stay ahead of CInt, which throws on non-numeric text and on numbers
+        ' beyond the Integer range. CInt rounds decimals to even, so "2.5" is saved as 2.
+        If Not IsNumeric(txtTrabajadores.Text) OrElse Math.Abs(CDbl(txtTrabajadores.Text)) > Integer.MaxValue Then
             MessageBox.Show("El nombre del puesto no puede estar vacio  ", "Aviso", MessageBoxButtons.OK, MessageBoxIcon.Information)
             txtTrabajadores.Focus()
             Exit Sub

@@ -36,8 +36,8 @@ Public Class frmVideoFoto
                 ' start.
                 btnStart_Click(Me, Nothing)
                 Threading.Thread.Sleep(100)
-                ' m_play3 stays Nothing when BuildGraph threw a COMException. In that case the
-                ' form stays uninitialised and the path labels are left as they are.
+                ' m_play3 stays Nothing when the graph could not be built. In that case the form
+                ' stays uninitialised and the path labels are left as they are.
                 If Not m_play3 Is Nothing Then
                     m_play3.StopGraph()
 
@@ -114,8 +114,12 @@ Public Class frmVideoFoto
                 ' dragged all the way to Maximum.
                 hsPosition.Maximum = m_play3.Duracion
 
-            Catch COMException As Runtime.InteropServices.COMException
-                MessageBox.Show("No se puede abrir el fichero: " + COMException.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Catch ex As Exception
+                ' BuildGraph reports its own failure and leaves no graph, so Duracion throws. The
+                ' half-made player is dropped and the next Play click builds it again.
+                m_play3 = Nothing
+                m_State = State.Uninit
+                MessageBox.Show("No se puede abrir el fichero: " + ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End Try
         End If
@@ -182,6 +186,7 @@ Public Class frmVideoFoto
             Dim sob As Bitmap = m_play3.snapImage()
             My.Computer.Clipboard.SetImage(sob)
             PicFotoCaptura.BackgroundImage = My.Computer.Clipboard.GetImage
+            sob.Dispose()
             PicFotoCaptura.BackgroundImageLayout = ImageLayout.Stretch
 
 
@@ -367,6 +372,8 @@ Public Class frmVideoFoto
 
     Private Sub btInicio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btInicio.Click
 
+        ' Before the first Play there is no graph, and a new one starts at 0 anyway.
+        If m_play3 Is Nothing Then Exit Sub
         m_play3.PosicionActual = 0
         hsPosition.Value = 0
 
@@ -420,8 +427,8 @@ Public Class frmVideoFoto
         ' until the method below names it by its photo id.
         Dim i As Integer = flPanelFotos.Controls.Count()
         foto.Name = "foto" & CStr(i)
-        ' The thumbnail shares the captured Image object rather than holding its own copy.
-        foto.BackgroundImage = PicFotoCaptura.BackgroundImage
+        ' The thumbnail holds its own copy, so disposing the capture elsewhere leaves it whole.
+        foto.BackgroundImage = New Bitmap(PicFotoCaptura.BackgroundImage)
 
         foto.BackgroundImageLayout = ImageLayout.Stretch
 

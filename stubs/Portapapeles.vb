@@ -16,12 +16,13 @@ Namespace My
         Private mImagen As Image
 
         Public Sub SetImage(ByVal image As Image)
-            Windows.Forms.Clipboard.SetImage(image)
-            mImagen = image
+            ' Like the clipboard, it keeps a copy and hands out a new image each time.
+            mImagen = New Bitmap(image)
+            Windows.Forms.Clipboard.SetImage(mImagen)
         End Sub
 
         Public Function GetImage() As Image
-            Return mImagen
+            Return New Bitmap(mImagen)
         End Function
     End Class
 

@@ -43,6 +43,14 @@ Public Class PruebasFactores
         Assert.True(cargada)
         Assert.Equal(1, New AccesoDatosFactores().ObtenerDatos().Rows.Count)
         Assert.Equal(3, ventana.grdFactores.Item(4, 0).Value)
+
+        Responder(Sub(f)
+                      Dim cuestionario As frmFactores = f
+                      cuestionario.opB3n.Checked = True
+                      cuestionario.btCancelar.PerformClick()
+                  End Sub)
+        ventana.btAnadirFactores.PerformClick()
+        Assert.Equal(3, ventana.grdFactores.Item(4, 0).Value)
     End Sub
 
     <Fact>

@@ -45,7 +45,7 @@ Public Class PruebasPuestoSeleccionado
 
     <Fact>
     Public Sub LaFotoDelPuestoSeCargaDeUnArchivoYSeBorra()
-        Dim ventana As Entrada = AbrirConPuestos("")
+        Dim ventana As Entrada = AbrirConPuestos("", Path.Combine(Carpeta, "otra.bmp"))
         Dim idPuesto As Integer = CInt(ventana.grdPuestos.Item(0, 0).Value)
         Dim foto As String = CrearFoto("nueva.bmp")
 
@@ -53,6 +53,7 @@ Public Class PruebasPuestoSeleccionado
         ventana.btCargarFoto.PerformClick()
         Assert.NotNull(ventana.picFoto.BackgroundImage)
         Assert.Equal(foto, LeerPuesto(idPuesto).rutaFoto)
+        Assert.Equal("Puesto ", LeerPuesto(idPuesto).Puesto)
 
         Contestar(DialogResult.Yes)
         ventana.btBorrarFoto.PerformClick()

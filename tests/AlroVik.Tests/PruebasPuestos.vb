@@ -51,12 +51,13 @@ Public Class PruebasPuestos
         Assert.Equal("¿Quiere borrar los datos de este puesto?", Mensajes.Single())
         Assert.Equal(0, New AccesoDatosPuestos().ObtenerDatos().Rows.Count)
         Assert.Equal(0, New AccesoDatosFactores().ObtenerDatos().Rows.Count)
+        Assert.Equal(0, ventana.grdPuestos.RowCount)
     End Sub
 
     <Fact>
     Public Sub UnPuestoSinNombreOConTrabajadoresQueNoSonNumeroNoSeGuarda()
         Dim ventana As Entrada = AbrirEmpresa()
-        For Each entrada As String() In {New String() {"", "3"}, New String() {"Soldador", "siete"}}
+        For Each entrada As String() In {New String() {"", "3"}, New String() {"Soldador", "siete"}, New String() {"Soldador", "99999999999"}}
             Dim valores As String() = entrada
             Responder(Sub(f)
                           Dim datos As frmPuestoDatos = f
@@ -69,7 +70,7 @@ Public Class PruebasPuestos
             ventana.btAnadirPuesto.PerformClick()
         Next
 
-        Assert.Equal(2, Mensajes.Count)
+        Assert.Equal(3, Mensajes.Count)
         Assert.Equal(0, New AccesoDatosPuestos().ObtenerDatos().Rows.Count)
     End Sub
 End Class

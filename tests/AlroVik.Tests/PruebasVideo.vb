@@ -148,11 +148,16 @@ Public Class PruebasVideo
 
         Mover(video, 2)
         Dim segunda As Bitmap = Capturar(video)
+        video.btAnadirFoto.PerformClick()
         video.btGuardarFoto.PerformClick()
         Assert.Same(segunda, AlroVik.My.MyProject.Forms.Entrada.picFoto.BackgroundImage)
         Using guardada As New Bitmap(foto)
             Assert.True(guardada.GetPixel(80, 100).B > 200)
         End Using
+        Capturar(video)
+        video.btGuardarFoto.PerformClick()
+        Dim miniatura As Bitmap = DirectCast(video.flPanelFotos.Controls(0), PictureBox).BackgroundImage
+        Assert.True(miniatura.GetPixel(80, 100).B > 200)
     End Sub
 
     <Fact>
@@ -172,13 +177,14 @@ Public Class PruebasVideo
         video = AlroVik.My.MyProject.Forms.frmVideoFoto
         Assert.Equal(2, video.flPanelFotos.Controls.Count)
 
-        Dim angulo As String = Nothing
+        Dim angulo As String = Nothing, centro As Color
         Responder(Sub(f)
                       Dim ampliada As frmFotoAmpliada = f
                       Dim raton As MethodInfo = GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance)
                       raton.Invoke(ampliada.picFoto, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
                       GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ampliada.picFoto, {New MouseEventArgs(MouseButtons.Left, 0, 101, 101, 0)})
                       angulo = ampliada.btBorrarFoto.Text
+                      centro = DirectCast(ampliada.picFoto.BackgroundImage, Bitmap).GetPixel(110, 110)
                       ampliada.btBorrarFoto.PerformClick()
                   End Sub)
         Contestar(DialogResult.Yes)
@@ -187,10 +193,39 @@ Public Class PruebasVideo
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(primera, {EventArgs.Empty})
 
         Assert.Equal("45", angulo)
+        Assert.True(centro.R > 200 AndAlso centro.B < 50, centro.ToString())
         Assert.Equal("¿Quiere borrar la foto?", Mensajes.Single())
         Assert.Equal(1, video.flPanelFotos.Controls.Count)
         Assert.False(File.Exists(rutaPrimera))
         Assert.Equal(1, New AccesosFotos().SeleccionarFotosTarea(mIdPuesto, 0).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LaFotoAmpliadaSinFotoNoFallaAlMoverNiAlBorrar()
+        Dim ampliada As New frmFotoAmpliada
+        ampliada.Show()
+        GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ampliada.picFoto, {New MouseEventArgs(MouseButtons.None, 0, 10, 10, 0)})
+        Contestar(DialogResult.Yes)
+        ampliada.btBorrarFoto.PerformClick()
+        Assert.Equal("¿Quiere borrar la foto?", Mensajes.Single())
+    End Sub
+
+    <Fact>
+    Public Sub UnVideoQueNoAbreSeRebobinaYSeReintenta()
+        Dim texto As String = Path.Combine(Carpeta, "notas.mp4")
+        File.WriteAllText(texto, "sin video")
+        Contestar(DialogResult.OK)
+        Contestar(DialogResult.OK)
+        Dim video As frmVideoFoto = AbrirVideo(texto)
+        video.btInicio.PerformClick()
+        Assert.Equal(0, video.hsPosition.Value)
+
+        Contestar(DialogResult.OK)
+        Contestar(DialogResult.OK)
+        Boton(video, "btnStart").PerformClick()
+        Assert.Equal(4, Mensajes.Count)
+        Assert.StartsWith("An error occured during the graph building", Mensajes(2))
+        Assert.False(Boton(video, "btnSnap").Enabled)
     End Sub
 
     <Fact>
