@@ -183,7 +183,7 @@ Public Class Entrada
         ' The hidden column 0 holds the position id. Every handler that reads SelectedCells(0)
         ' expects it there.
         grdPuestos.Columns(0).HeaderText = "idPuesto"
-        grdPuestos.Columns(0).AutoSizeMode = AlroVik.Fill
+        grdPuestos.Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         grdPuestos.Columns(0).SortMode = DataGridViewColumnSortMode.Automatic
         grdPuestos.Columns(0).Visible = False
 
@@ -191,7 +191,7 @@ Public Class Entrada
         grdPuestos.Columns(1).HeaderCell.Style.Font = New Font("Microsoft Sans Serif", 9, FontStyle.Regular, GraphicsUnit.Pixel)
         grdPuestos.Columns(1).Width = 250
         grdPuestos.Columns(1).HeaderText = "Nombre puesto"
-        grdPuestos.Columns(1).AutoSizeMode = AlroVik.Fill
+        grdPuestos.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         grdPuestos.Columns(1).SortMode = DataGridViewColumnSortMode.Automatic
         grdPuestos.Columns(1).Visible = True
 
@@ -199,7 +199,7 @@ Public Class Entrada
         grdPuestos.Columns(2).HeaderCell.Style.Font = New Font("Microsoft Sans Serif", 9, FontStyle.Regular, GraphicsUnit.Pixel)
         grdPuestos.Columns(2).Width = 100
         grdPuestos.Columns(2).HeaderText = "Nº Trabajadores"
-        grdPuestos.Columns(2).AutoSizeMode = AlroVik.Fill
+        grdPuestos.Columns(2).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         grdPuestos.Columns(2).SortMode = DataGridViewColumnSortMode.Automatic
         grdPuestos.Columns(2).Visible = True
 
@@ -422,7 +422,7 @@ Public Class Entrada
         ' Column 0 holds the position id, not a factor id. grdFactores_CellContentClick reads it
         ' back as idPuesto.
         grdFactores.Columns(0).HeaderText = "idFactor"
-        grdFactores.Columns(0).AutoSizeMode = AlroVik.Fill
+        grdFactores.Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         grdFactores.Columns(0).SortMode = DataGridViewColumnSortMode.Automatic
         grdFactores.Columns(0).Visible = False
 
@@ -430,7 +430,7 @@ Public Class Entrada
         grdFactores.Columns(1).HeaderCell.Style.Font = New Font("Microsoft Sans Serif", 9, FontStyle.Regular, GraphicsUnit.Pixel)
         grdFactores.Columns(1).Width = 100
         grdFactores.Columns(1).HeaderText = "Nombre puesto"
-        grdFactores.Columns(1).AutoSizeMode = AlroVik.Fill
+        grdFactores.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
         grdFactores.Columns(1).SortMode = DataGridViewColumnSortMode.Automatic
         grdFactores.Columns(1).Visible = True
 
