@@ -330,7 +330,7 @@ Public Class Capture3
 
                 If p <> IntPtr.Zero Then
                     Dim bmi As New BitmapInfoHeader
-                    Marshal.PtrToStructure(p, DirectCast(bmi, Object))
+                    Marshal.PtrToStructure(p, bmi)
 
 
                     ' Pixels start after the 40-byte header. Stride is bytes per pixel times

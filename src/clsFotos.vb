@@ -10,7 +10,7 @@ Public Class AccesosFotos
     Private datos As New sqlDatos
 
     Public Function ObtenerDatos() As DataTable 'devuelve todos los datos de las fotos
-        Dim tableName As String = ("Fotos")
+        Dim tableName As String = "Fotos"
         Dim strSql = "SELECT * from Fotos"
 
         Return datos.sqlConsulta(strSql, tableName)
@@ -21,8 +21,8 @@ Public Class AccesosFotos
     ''' </summary>
     Public Function SeleccionarFoto(ByVal idFoto As Integer) As DataRow 'seleccionamos una foto con un id en concreto
         Dim strSql As String
-        Dim tablename As String = ("FotoDatos")
-        strSql = ("SELECT * from Fotos WHERE idFotos = " & idFoto)
+        Dim tablename As String = "FotoDatos"
+        strSql = "SELECT * from Fotos WHERE idFotos = " & idFoto
 
         Dim m_dataTable As DataTable
         m_dataTable = datos.sqlConsulta(strSql, tablename)
@@ -38,8 +38,8 @@ Public Class AccesosFotos
     ''' </summary>
     Public Function SeleccionarFotosTarea(ByVal idTarea As Integer, ByVal numMetodo As Integer) As DataTable 'seleccionamos las fotos de una tarea y un método
         Dim strSql As String
-        Dim tablename As String = ("FotoDatos")
-        strSql = ("SELECT * from Fotos WHERE idTarea = " & idTarea & " AND numMetodo = " & numMetodo)
+        Dim tablename As String = "FotoDatos"
+        strSql = "SELECT * from Fotos WHERE idTarea = " & idTarea & " AND numMetodo = " & numMetodo
 
         Dim m_dataTable As DataTable
         m_dataTable = datos.sqlConsulta(strSql, tablename)
@@ -94,7 +94,7 @@ Public Class AccesosFotos
     ''' </summary>
     Public Function ActualizarFoto(ByVal foto As DatosFotos, ByVal idFoto As Integer) As Boolean
         Dim ActualizarRegistro = True
-        Dim strSqlCamposInsertados = ("UPDATE Fotos SET ")
+        Dim strSqlCamposInsertados = "UPDATE Fotos SET "
         strSqlCamposInsertados += "numMetodo = '" & foto.numMetodo & "', rutaFoto = '" & Replace(foto.rutaFoto, "'", "''") & "' "
         strSqlCamposInsertados += "WHERE idFotos = " & idFoto
 

@@ -18,7 +18,7 @@ Public Class frmFotoAmpliada
         'capturamos la imagen
         If Not foto.BackgroundImage Is Nothing Then
 
-            If foto.BackgroundImage.PixelFormat <> 0 Then
+            If foto.BackgroundImage.PixelFormat <> Imaging.PixelFormat.Undefined Then
                 picFoto.BackgroundImage = foto.BackgroundImage
                 picFoto.Name = foto.Name
                 picFoto.BackgroundImageLayout = ImageLayout.Stretch

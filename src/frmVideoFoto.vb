@@ -148,7 +148,7 @@ Public Class frmVideoFoto
     Private Sub m_play_StopPlay(ByVal sender As Object)
         'nos avisan que se ha acabado el vídeo por lo que paramos
         AddItemToList(False)
-        AddTextToList(("   &Play"), btnStart)
+        AddTextToList("   &Play", btnStart)
         ' Once the state leaves Playing, t_Tick stops updating even though the timer keeps
         ' running. The next Play click runs the graph again.
         m_State = State.Stopped
