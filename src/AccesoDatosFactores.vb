@@ -17,13 +17,7 @@ Public Class AccesoDatosFactores
     Public Function AnadirFactor(factor As DatosFactores) As Boolean
         Dim resultado As Boolean = True
 
-        Dim Ins As New DateTime
         Dim Ins_Str As String
-        Dim Ahora_Str As String
-        Ins = DateTime.Now
-        Ahora_Str = Right("0000" & CStr(Ins.Year), 4) + Right("00" & CStr(Ins.Month), 2) + _
-            Right("00" & CStr(Ins.Day), 2) + " " + Right("00" & CStr(Ins.Hour), 2) + ":" + _
-            Right("00" & CStr(Ins.Minute), 2) + ":" + Right("00" & CStr(Ins.Second), 2)
         Ins_Str = "INSERT INTO Factores ( idPuesto, facA1, facA2, facA3, facA4, facA5, facA6, facAtot, facB1, facB2, facB3, facB4, facBtot ) VALUES "
         Ins_Str = Ins_Str & "('" & factor.idPuesto & "', '" & factor.facA1 & "', '" & factor.facA2 & "', '" & factor.facA3 & "', '" & factor.facA4 & "', '" & factor.facA5 & "', '" & factor.facA6 & "', '" & factor.facAtot & "', '" & factor.facB1 & "', '" & factor.facB2 & "', '" & factor.facB3 & "', '" & factor.facB4 & "', '" & factor.facBtot & "' )"
         datos.Sql_EjecutaSinRes(Ins_Str)

@@ -109,13 +109,7 @@ Public Class AccesoDatosPuestos
     Public Function AnadirPuesto(puesto As DatosPuestos) As Boolean
         Dim resultado As Boolean = True
 
-        Dim Ins As New DateTime
         Dim Ins_Str As String
-        Dim Ahora_Str As String
-        Ins = DateTime.Now
-        Ahora_Str = Right("0000" & CStr(Ins.Year), 4) + Right("00" & CStr(Ins.Month), 2) + _
-            Right("00" & CStr(Ins.Day), 2) + " " + Right("00" & CStr(Ins.Hour), 2) + ":" + _
-            Right("00" & CStr(Ins.Minute), 2) + ":" + Right("00" & CStr(Ins.Second), 2)
         Ins_Str = "INSERT INTO Puesto ( idEmpresa, idFactor, Empresa, Puesto, Area, Trabajador, Nomautor, Empreautor, FechaInforme, FechaRev, Formautor, Observaciones, trabajadores, rutaFoto, rutaVideo, tareas ) VALUES "
         Ins_Str = Ins_Str & "('" & puesto.idEmpresa & "', '" & puesto.idFactor & "', '" & Escapar(puesto.Empresa) & "', '" & Escapar(puesto.Puesto) & "', '" & Escapar(puesto.Area) & "', '" & Escapar(puesto.Trabajador) & "', '" & Escapar(puesto.Nomautor) & "', '" & Escapar(puesto.Empreautor) & "', '" & puesto.FechaInforme & "', '" & puesto.FechaRev & "', '" & Escapar(puesto.Formautor) & "', '" & Escapar(puesto.Observaciones) & "', '" & puesto.trabajadores & "', '" & Escapar(puesto.rutaFoto) & "', '" & Escapar(puesto.rutaVideo) & "', '" & Escapar(puesto.tareas) & "' )"
         datos.Sql_EjecutaSinRes(Ins_Str)

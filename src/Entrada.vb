@@ -393,14 +393,6 @@ Public Class Entrada
         Dim cellFCIco_1 As New DataGridViewTextBoxColumn
         Dim cellFCIco_2 As New DataGridViewTextBoxColumn
         Dim cellFCIco_3 As New DataGridViewTextBoxColumn
-        Dim cellFCIco_4 As New DataGridViewTextBoxColumn
-        Dim cellFCIco_5 As New DataGridViewTextBoxColumn
-        Dim cellFCIco_6 As New DataGridViewTextBoxColumn
-        Dim cellFCIco_7 As New DataGridViewTextBoxColumn
-        Dim cellFCIco_8 As New DataGridViewTextBoxColumn
-        Dim cellFCIco_9 As New DataGridViewTextBoxColumn
-        Dim cellFCIco_10 As New DataGridViewTextBoxColumn
-        Dim cellFCIco_11 As New DataGridViewTextBoxColumn
 
 
         ' Setting ColumnCount to 3 drops the image and text columns inserted by an earlier call,
@@ -661,14 +653,6 @@ Public Class Entrada
         Dim mFactor3 As Double = 1
         Dim mFactor4 As Double = 4
         Dim mFactor5 As Double = 3
-
-        Dim mfA1 As Double = 12
-        Dim mfA2 As Double = 22
-        Dim mfA3 As Double = 1
-        Dim mfA4 As Double = 4
-        Dim mfA5 As Double = 5
-        Dim mfA6 As Double = 7
-        Dim mfA7 As Double = 1
 
         ' Points must be added before AxisLabel and Color are set, because those lines index
         ' Points(0) to Points(4).

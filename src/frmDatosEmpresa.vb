@@ -165,15 +165,7 @@ Public Class frmDatosEmpresa
     ''' record to the data layer.
     ''' </summary>
     Public Sub BorrarEmpresa(numEmpresa As Integer)
-        Dim I As Integer
-        Dim Trans As OleDb.OleDbTransaction
-        Dim DatosPuesto As New DataTable()
-        Dim DatosPuestos As New DatosPuestos()
-
-        I = numEmpresa
-
         Cursor.Current = Cursors.WaitCursor
-        DatosPuesto.Dispose()
 
         EmpresaDt = mDatosEmpresa.ObtenerDatos()
 

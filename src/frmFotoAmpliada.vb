@@ -94,12 +94,9 @@ Public Class frmFotoAmpliada
         ' Drawn on the box's surface, not into the photo, which the source box shares.
         Dim grfx As Graphics = picFoto.CreateGraphics()
         Dim newPoint As New Point(0, 0)
-        Dim myRectangles As Rectangle
         grfx.FillEllipse(Brushes.White, New Rectangle(100, 100, 100, 100))
         grfx.FillRectangle(Brushes.Azure, New Rectangle(100, 100, 50, 50))
         grfx.Dispose()
-
-        Dim circulo As New Circle(37, 43, 2.5)
 
         If Not (m_line Is Nothing) Then
             If picFoto.Capture Then

@@ -22,7 +22,7 @@ Public Class frmPuestoDatos
 
     Private Sub btAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAceptar.Click
         ' A blank worker count is saved as 0 instead of failing the numeric check below.
-        If txtTrabajadores.Text = "" Or txtTrabajadores.Text = "" Then
+        If txtTrabajadores.Text = "" Then
             txtTrabajadores.Text = "0"
         End If
 

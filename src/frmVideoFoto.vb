@@ -172,14 +172,6 @@ Public Class frmVideoFoto
     End Sub
     Private Sub btnSnap_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSnap.Click
 
-        Dim directorioApp, directorioFotos As String
-
-        directorioApp = My.Application.Info.DirectoryPath
-        If directorioApp.EndsWith("\") Then
-            directorioFotos = directorioApp + "documentos\"
-        Else
-            directorioFotos = directorioApp + "\documentos\"
-        End If
         Try
             ' The frame passes through the clipboard, which replaces whatever the user had copied
             ' there.
@@ -477,9 +469,7 @@ Public Class frmVideoFoto
 
     End Sub
     Private Sub PictureBox_Click(ByVal sender As Object, ByVal e As EventArgs) Handles flPanelFotos.Click
-        Dim foto As New PictureBox
-        Dim AccesoFotos As New AccesosFotos
-        Dim fotoseleccionada As New DatosFotos
+        Dim foto As PictureBox
         ' A click on the panel itself also reaches this handler and is ignored by the type check.
         If sender.GetType Is GetType(PictureBox) Then
             foto = CType(sender, PictureBox)
