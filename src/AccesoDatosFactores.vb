@@ -25,11 +25,11 @@ Public Class AccesoDatosFactores
         Return resultado
     End Function
 
-    Public Function ActualizarFactor(tarea As DatosFactores, idPuesto As Integer) As Boolean
+    Public Function ActualizarFactor(factor As DatosFactores, idPuesto As Integer) As Boolean
         Dim resultado As Boolean = True
 
         Dim Act_Str As String
-        Act_Str = "UPDATE Factores SET idPuesto = '" & tarea.idPuesto & "', facA1 = '" & tarea.facA1 & "', facA2 = '" & tarea.facA2 & "', facA3 = '" & tarea.facA3 & "', facA4 = '" & tarea.facA4 & "', facA5 = '" & tarea.facA5 & "', facA6 = '" & tarea.facA6 & "', facAtot = '" & tarea.facAtot & "', facB1 = '" & tarea.facB1 & "', facB2 = '" & tarea.facB2 & "', facB3 = '" & tarea.facB3 & "', facB4 = '" & tarea.facB4 & "', facBtot = '" & tarea.facBtot & "' "
+        Act_Str = "UPDATE Factores SET idPuesto = '" & factor.idPuesto & "', facA1 = '" & factor.facA1 & "', facA2 = '" & factor.facA2 & "', facA3 = '" & factor.facA3 & "', facA4 = '" & factor.facA4 & "', facA5 = '" & factor.facA5 & "', facA6 = '" & factor.facA6 & "', facAtot = '" & factor.facAtot & "', facB1 = '" & factor.facB1 & "', facB2 = '" & factor.facB2 & "', facB3 = '" & factor.facB3 & "', facB4 = '" & factor.facB4 & "', facBtot = '" & factor.facBtot & "' "
         Act_Str = Act_Str & "WHERE idPuesto = " & idPuesto
         datos.Sql_EjecutaSinRes(Act_Str)
 

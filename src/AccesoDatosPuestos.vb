@@ -190,11 +190,11 @@ Public Class AccesoDatosPuestos
         Return resultado
     End Function
 
-    Public Function ActualizarPuesto(tarea As DatosPuestos, idPuesto As Integer) As Boolean
+    Public Function ActualizarPuesto(puesto As DatosPuestos, idPuesto As Integer) As Boolean
         Dim resultado As Boolean = True
 
         Dim Act_Str As String
-        Act_Str = "UPDATE Puesto SET idEmpresa = '" & tarea.idEmpresa & "', idFactor = '" & tarea.idFactor & "', Empresa = '" & Escapar(tarea.Empresa) & "', Puesto = '" & Escapar(tarea.Puesto) & "', Area = '" & Escapar(tarea.Area) & "', Trabajador = '" & Escapar(tarea.Trabajador) & "', Nomautor = '" & Escapar(tarea.Nomautor) & "', Empreautor = '" & Escapar(tarea.Empreautor) & "', FechaInforme = '" & tarea.FechaInforme & "', FechaRev = '" & tarea.FechaRev & "', Formautor = '" & Escapar(tarea.Formautor) & "', tareas = '" & Escapar(tarea.tareas) & "', trabajadores = '" & tarea.trabajadores & "', rutaFoto = '" & Escapar(tarea.rutaFoto) & "', rutaVideo = '" & Escapar(tarea.rutaVideo) & "', Observaciones = '" & Escapar(tarea.Observaciones) & "' "
+        Act_Str = "UPDATE Puesto SET idEmpresa = '" & puesto.idEmpresa & "', idFactor = '" & puesto.idFactor & "', Empresa = '" & Escapar(puesto.Empresa) & "', Puesto = '" & Escapar(puesto.Puesto) & "', Area = '" & Escapar(puesto.Area) & "', Trabajador = '" & Escapar(puesto.Trabajador) & "', Nomautor = '" & Escapar(puesto.Nomautor) & "', Empreautor = '" & Escapar(puesto.Empreautor) & "', FechaInforme = '" & puesto.FechaInforme & "', FechaRev = '" & puesto.FechaRev & "', Formautor = '" & Escapar(puesto.Formautor) & "', tareas = '" & Escapar(puesto.tareas) & "', trabajadores = '" & puesto.trabajadores & "', rutaFoto = '" & Escapar(puesto.rutaFoto) & "', rutaVideo = '" & Escapar(puesto.rutaVideo) & "', Observaciones = '" & Escapar(puesto.Observaciones) & "' "
         Act_Str = Act_Str & "WHERE idPuesto = " & idPuesto
         datos.Sql_EjecutaSinRes(Act_Str)
 
@@ -216,13 +216,13 @@ Public Class AccesoDatosPuestos
     End Function
     Public Function MarcarEmpresaSeleccionada(idEmpresa As Integer) As Boolean
         Dim resultado As Boolean
-        Dim Bor_Str As String
+        Dim Act_Str As String
 
-        Bor_Str = "UPDATE Empresa SET Seleccionada = 0"
-        datos.Sql_EjecutaSinRes(Bor_Str)
+        Act_Str = "UPDATE Empresa SET Seleccionada = 0"
+        datos.Sql_EjecutaSinRes(Act_Str)
 
-        Bor_Str = "UPDATE Empresa SET Seleccionada = -1 WHERE idEmpresa = " & idEmpresa
-        datos.Sql_EjecutaSinRes(Bor_Str)
+        Act_Str = "UPDATE Empresa SET Seleccionada = -1 WHERE idEmpresa = " & idEmpresa
+        datos.Sql_EjecutaSinRes(Act_Str)
 
         Return resultado
     End Function

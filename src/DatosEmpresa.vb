@@ -84,29 +84,28 @@ Public Class DatosEmpresa
 
     Public Function BorrarEmpresa(empresa As DatosEmpresaR) As Boolean
         Dim rst As Boolean
-        Dim sqlInsert As String
-        sqlInsert = "DELETE FROM Empresa "
-        sqlInsert = sqlInsert & "WHERE idEmpresa = " & empresa.idEmpresa
-        datos.Sql_EjecutaSinRes(sqlInsert)
+        Dim sqlDelete As String
+        sqlDelete = "DELETE FROM Empresa "
+        sqlDelete = sqlDelete & "WHERE idEmpresa = " & empresa.idEmpresa
+        datos.Sql_EjecutaSinRes(sqlDelete)
         Return rst
     End Function
 
     Public Function BorrarEmpresaId(idEmpresa As Integer) As Boolean
         Dim rst As Boolean
-        Dim sqlInsert As String
-        sqlInsert = "DELETE FROM Empresa "
-        sqlInsert = sqlInsert & "WHERE idEmpresa = " & idEmpresa
-        datos.Sql_EjecutaSinRes(sqlInsert)
+        Dim sqlDelete As String
+        sqlDelete = "DELETE FROM Empresa "
+        sqlDelete = sqlDelete & "WHERE idEmpresa = " & idEmpresa
+        datos.Sql_EjecutaSinRes(sqlDelete)
         Return rst
     End Function
 
-    Public Function ActualizarEmpresa(tarea As DatosEmpresaR, idEmpresa As Integer) As Boolean
+    Public Function ActualizarEmpresa(empresa As DatosEmpresaR, idEmpresa As Integer) As Boolean
         Dim rst As Boolean = True
-        Dim sqlInsert As String
-        sqlInsert = "UPDATE Empresa SET nomEmpresa = '" & EscaparTexto(tarea.nomEmpresa) & "', Direccion = '" & EscaparTexto(tarea.
-        Direccion) & "', Poblacion = '" & EscaparTexto(tarea.Poblacion) & "', Provincia = '" & EscaparTexto(tarea.Provincia) & "', Municipio = '" & EscaparTexto(tarea.Municipio) & "', Pais = '" & EscaparTexto(tarea.Pais) & "', Codigo_postal = '" & EscaparTexto(tarea.Codigo_postal) & "', Telefono = '" & EscaparTexto(tarea.Telefono) & "', Cif = '" & EscaparTexto(tarea.Cif) & "', email = '" & EscaparTexto(tarea.email) & "', ccc = '" & EscaparTexto(tarea.ccc) & "', cenae = '" & EscaparTexto(tarea.cenae) & "', Observaciones = '" & EscaparTexto(tarea.Observaciones) & "' "
-        sqlInsert = sqlInsert & "WHERE idEmpresa = " & idEmpresa
-        datos.Sql_EjecutaSinRes(sqlInsert)
+        Dim sqlUpdate As String
+        sqlUpdate = "UPDATE Empresa SET nomEmpresa = '" & EscaparTexto(empresa.nomEmpresa) & "', Direccion = '" & EscaparTexto(empresa.Direccion) & "', Poblacion = '" & EscaparTexto(empresa.Poblacion) & "', Provincia = '" & EscaparTexto(empresa.Provincia) & "', Municipio = '" & EscaparTexto(empresa.Municipio) & "', Pais = '" & EscaparTexto(empresa.Pais) & "', Codigo_postal = '" & EscaparTexto(empresa.Codigo_postal) & "', Telefono = '" & EscaparTexto(empresa.Telefono) & "', Cif = '" & EscaparTexto(empresa.Cif) & "', email = '" & EscaparTexto(empresa.email) & "', ccc = '" & EscaparTexto(empresa.ccc) & "', cenae = '" & EscaparTexto(empresa.cenae) & "', Observaciones = '" & EscaparTexto(empresa.Observaciones) & "' "
+        sqlUpdate = sqlUpdate & "WHERE idEmpresa = " & idEmpresa
+        datos.Sql_EjecutaSinRes(sqlUpdate)
         Return rst
     End Function
 

@@ -81,10 +81,10 @@ Public Class AccesosFotos
     ''' </summary>
     Public Function BorrarFoto(ByVal foto As DatosFotos) As Boolean
         Dim BorrarRegistro = True
-        Dim strSqlCamposInsertados = "DELETE FROM Fotos "
-        strSqlCamposInsertados += "WHERE idFotos = " & foto.idFoto
+        Dim strSqlBorrar = "DELETE FROM Fotos "
+        strSqlBorrar += "WHERE idFotos = " & foto.idFoto
 
-        datos.Sql_EjecutaSinRes(strSqlCamposInsertados)
+        datos.Sql_EjecutaSinRes(strSqlBorrar)
 
         Return BorrarRegistro
     End Function
@@ -94,11 +94,11 @@ Public Class AccesosFotos
     ''' </summary>
     Public Function ActualizarFoto(ByVal foto As DatosFotos, ByVal idFoto As Integer) As Boolean
         Dim ActualizarRegistro = True
-        Dim strSqlCamposInsertados = "UPDATE Fotos SET "
-        strSqlCamposInsertados += "numMetodo = '" & foto.numMetodo & "', rutaFoto = '" & Replace(foto.rutaFoto, "'", "''") & "' "
-        strSqlCamposInsertados += "WHERE idFotos = " & idFoto
+        Dim strSqlActualizar = "UPDATE Fotos SET "
+        strSqlActualizar += "numMetodo = '" & foto.numMetodo & "', rutaFoto = '" & Replace(foto.rutaFoto, "'", "''") & "' "
+        strSqlActualizar += "WHERE idFotos = " & idFoto
 
-        datos.Sql_EjecutaSinRes(strSqlCamposInsertados)
+        datos.Sql_EjecutaSinRes(strSqlActualizar)
 
         Return ActualizarRegistro
     End Function
