@@ -298,14 +298,13 @@ Public Class frmVideoFoto
     Private Sub btGuardarFoto_Click(sender As System.Object, e As System.EventArgs) Handles btGuardarFoto.Click
         Dim AccesoEmpresa As New DatosEmpresa
         Dim datosEmp As New DatosEmpresaR
-        Dim directorioApp, directorioFotos As String
+        Dim directorioFotos As String
         Dim directorioFotosEmpresa As String = variables.rutaDocumentos & "/Belvivo/"
 
-        directorioApp = directorioFotosEmpresa
-        If directorioApp.EndsWith("/") Then
-            directorioFotos = directorioApp + "documentos/"
+        If directorioFotosEmpresa.EndsWith("/") Then
+            directorioFotos = directorioFotosEmpresa + "documentos/"
         Else
-            directorioFotos = directorioApp + "/documentos/"
+            directorioFotos = directorioFotosEmpresa + "/documentos/"
         End If
         datosEmp.AsignarDatos(AccesoEmpresa.SeleccionarEmpresa(gIdEmpresa))
         Dim directorioFotosEmp As String = directorioFotos + datosEmp.idEmpresa.ToString
@@ -433,14 +432,13 @@ Public Class frmVideoFoto
 
         Dim datosEmp As New DatosEmpresaR
         Dim AccesoEmpresa As New DatosEmpresa
-        Dim directorioApp, directorioFotos As String
+        Dim directorioFotos As String
         Dim directorioFotosEmpresa As String = variables.rutaDocumentos & "/JalneVan/"
 
-        directorioApp = directorioFotosEmpresa
-        If directorioApp.EndsWith("/") Then
-            directorioFotos = directorioApp + "documentos/"
+        If directorioFotosEmpresa.EndsWith("/") Then
+            directorioFotos = directorioFotosEmpresa + "documentos/"
         Else
-            directorioFotos = directorioApp + "/documentos/"
+            directorioFotos = directorioFotosEmpresa + "/documentos/"
         End If
 
 
